@@ -722,6 +722,33 @@ Module etc_Module
         End If
     End Sub
 
+    ''' <summary>
+    ''' Returns one template line with {/item1} to {/item8} replaced by the text of cmb_Item1 to
+    ''' cmb_Item8, and {/time} by the current date and time when chk_Check0 is checked (by nothing
+    ''' when it is not), followed by a line break.
+    ''' </summary>
+    Public Function Memo_Script(ByVal line As String) As String
+        Dim time As String = ""
+        If frm_Main.chk_Check0.Checked = True Then
+            time = Format(Now, "yyyy/MM/dd HH:mm")
+        End If
+        line = line.Replace("{/time}", time)
+        line = line.Replace("{/item1}", frm_Main.cmb_Item1.Text)
+        line = line.Replace("{/item2}", frm_Main.cmb_Item2.Text)
+        line = line.Replace("{/item3}", frm_Main.cmb_Item3.Text)
+        line = line.Replace("{/item4}", frm_Main.cmb_Item4.Text)
+        line = line.Replace("{/item5}", frm_Main.cmb_Item5.Text)
+        line = line.Replace("{/item6}", frm_Main.cmb_Item6.Text)
+        line = line.Replace("{/item7}", frm_Main.cmb_Item7.Text)
+        line = line.Replace("{/item8}", frm_Main.cmb_Item8.Text)
+        Return line & vbNewLine
+    End Function
+
+    '初期テンプレート
+    Public Sub templ()
+        frm_Main.txt_Template.Text = "{/time} {/item1} {/item2} {/item3} {/item4} {/item5} {/item6} {/item7} {/item8}"
+    End Sub
+
     Public Sub File_Tab()
         Dim stfolder As String = System.IO.Path.GetDirectoryName(frm_Main.txt_FileName.Text)
         Dim stfile As String = System.IO.Path.GetFileName(frm_Main.txt_FileName.Text)
