@@ -104,7 +104,7 @@ Module etc_Module
 
     ''' <summary>
     ''' Loads the memo, item and template file paths. An empty value falls back to a fixed file
-    ''' under the application folder, and its folder is created first.
+    ''' under filePath, and its folder is created first.
     ''' </summary>
     Public Sub Setting_File()
         Dim line As String = ""
@@ -130,7 +130,7 @@ Module etc_Module
                             If IO.Directory.Exists(filePath & "\" & defaultDir) = False Then
                                 IO.Directory.CreateDirectory(filePath & "\" & defaultDir)
                             End If
-                            Dim FileName As String = My.Application.Info.DirectoryPath & "\" & defaultDir & "\" & defaultFile
+                            Dim FileName As String = filePath & "\" & defaultDir & "\" & defaultFile
                             frm_Main.txt_FileName.Text = FileName
                         End If
                     Case "ItemFile"
@@ -144,7 +144,7 @@ Module etc_Module
                                 If IO.Directory.Exists(filePath & "\" & itemDir) = False Then
                                     IO.Directory.CreateDirectory(filePath & "\" & itemDir)
                                 End If
-                                Dim ItemFile As String = My.Application.Info.DirectoryPath & "\" & itemDir & "\" & itemFileName
+                                Dim ItemFile As String = filePath & "\" & itemDir & "\" & itemFileName
                                 frm_Main.txt_ItemFile.Text = ItemFile
                             End If
                         End If
@@ -157,7 +157,7 @@ Module etc_Module
                                 If IO.Directory.Exists(filePath & "\" & templateDir) = False Then
                                     IO.Directory.CreateDirectory(filePath & "\" & templateDir)
                                 End If
-                                Dim TemplateFile As String = My.Application.Info.DirectoryPath & "\" & templateDir & "\" & templateFileName
+                                Dim TemplateFile As String = filePath & "\" & templateDir & "\" & templateFileName
                                 frm_Main.txt_TemplateFile.Text = TemplateFile
                             End If
                         End If
