@@ -108,8 +108,7 @@ Module etc_Module
     ''' </summary>
     Public Sub Setting_File()
         Dim line As String = ""
-        Dim words(2) As String
-        Dim write(4) As String
+        Dim words() As String
         Dim setStr As String = ""
 
         If IO.File.Exists(filePath & "\" & settingFileName) Then
@@ -130,8 +129,7 @@ Module etc_Module
                             If IO.Directory.Exists(filePath & "\" & defaultDir) = False Then
                                 IO.Directory.CreateDirectory(filePath & "\" & defaultDir)
                             End If
-                            Dim FileName As String = filePath & "\" & defaultDir & "\" & defaultFile
-                            frm_Main.txt_FileName.Text = FileName
+                            frm_Main.txt_FileName.Text = filePath & "\" & defaultDir & "\" & defaultFile
                         End If
                     Case "ItemFile"
                         ' Custom item and template paths apply only when registered; otherwise
@@ -144,8 +142,7 @@ Module etc_Module
                                 If IO.Directory.Exists(filePath & "\" & itemDir) = False Then
                                     IO.Directory.CreateDirectory(filePath & "\" & itemDir)
                                 End If
-                                Dim ItemFile As String = filePath & "\" & itemDir & "\" & itemFileName
-                                frm_Main.txt_ItemFile.Text = ItemFile
+                                frm_Main.txt_ItemFile.Text = filePath & "\" & itemDir & "\" & itemFileName
                             End If
                         End If
                     Case "TemplateFile"
@@ -157,8 +154,7 @@ Module etc_Module
                                 If IO.Directory.Exists(filePath & "\" & templateDir) = False Then
                                     IO.Directory.CreateDirectory(filePath & "\" & templateDir)
                                 End If
-                                Dim TemplateFile As String = filePath & "\" & templateDir & "\" & templateFileName
-                                frm_Main.txt_TemplateFile.Text = TemplateFile
+                                frm_Main.txt_TemplateFile.Text = filePath & "\" & templateDir & "\" & templateFileName
                             End If
                         End If
                 End Select
@@ -482,8 +478,6 @@ Module etc_Module
         ' Must run after Setting_Item, because the saved indexes select from the lists it fills.
         If IO.File.Exists(filePath & "\" & temporaryFileName) Then
             Dim line As String = ""
-            Dim sect As String = ""
-            Dim write As String = ""
             Try
                 Dim reader As New IO.StreamReader(filePath & "\" & temporaryFileName, System.Text.Encoding.GetEncoding("shift_jis"))
                 Do Until reader.Peek() = -1
@@ -680,8 +674,6 @@ Module etc_Module
     End Sub
 
     Public Sub Save_Memo()
-        Dim stfolder As String = System.IO.Path.GetDirectoryName(frm_Main.txt_FileName.Text)
-        Dim stfile As String = System.IO.Path.GetFileName(frm_Main.txt_FileName.Text)
         Try
             Dim srw As New IO.StreamWriter(frm_Main.txt_FileName.Text, False, System.Text.Encoding.GetEncoding("shift_jis"))
             srw.Write(frm_Main.txt_Memo.Text)
@@ -753,12 +745,9 @@ Module etc_Module
         Dim stfolder As String = System.IO.Path.GetDirectoryName(frm_Main.txt_FileName.Text)
         Dim stfile As String = System.IO.Path.GetFileName(frm_Main.txt_FileName.Text)
 
-        Dim flg As Integer
-
         ' With no file name set, the dialog opens in the default data folder, which is created if
         ' missing.
         If stfile = "" Then
-            flg = 0
             CheckMake_DefaultDir()
             frm_Main.dlg_OpenFile.InitialDirectory = filePath & "\" & defaultDir
         Else
@@ -770,7 +759,7 @@ Module etc_Module
         frm_Main.dlg_OpenFile.FileName = stfile
 
         If frm_Main.dlg_OpenFile.ShowDialog() = DialogResult.OK Then
-            frm_Main.txt_FileName.Text = frm_Main.dlg_OpenFile.FileName()
+            frm_Main.txt_FileName.Text = frm_Main.dlg_OpenFile.FileName
             'ファイル設定保存
             Setting_Save("File")
         End If
@@ -1102,7 +1091,7 @@ Module etc_Module
     ''' </summary>
     Public Sub Setting_Font()
         Dim line As String = ""
-        Dim words(2) As String
+        Dim words() As String
         Dim write(4) As String
         If cip() = 1 Then
             Try
