@@ -64,7 +64,7 @@ Partial Class frm_Main
         Me.MenuItem1 = New System.Windows.Forms.MenuItem()
         Me.MenuItem2 = New System.Windows.Forms.MenuItem()
         Me.MenuItem3 = New System.Windows.Forms.MenuItem()
-        Me.mnu_Resu = New System.Windows.Forms.MenuItem()
+        Me.mnu_Registration = New System.Windows.Forms.MenuItem()
         Me.dlg_OpenFile = New System.Windows.Forms.OpenFileDialog()
         Me.font_Dialog = New System.Windows.Forms.FontDialog()
         '
@@ -499,7 +499,7 @@ Partial Class frm_Main
         '
         'MainMenu1
         '
-        Me.MainMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnu_Option, Me.mnu_Resu})
+        Me.MainMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnu_Option, Me.mnu_Registration})
         '
         'mnu_Option
         '
@@ -596,7 +596,7 @@ Partial Class frm_Main
     Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
-    Friend WithEvents mnu_Resu As System.Windows.Forms.MenuItem
+    Friend WithEvents mnu_Registration As System.Windows.Forms.MenuItem
     Friend WithEvents dlg_OpenFile As System.Windows.Forms.OpenFileDialog
     Friend WithEvents font_Dialog As System.Windows.Forms.FontDialog
 End Class

@@ -8,7 +8,7 @@ Public Class frm_Main
         txt_FileName.Text = filePath & "\" & defaultDir & "\" & defaultFile
         txt_ItemFile.Text = filePath & "\" & itemDir & "\" & itemFileName
         txt_TemplateFile.Text = filePath & "\" & templateDir & "\" & templateFileName
-        mnu_Resu.Text = RvStr("録登スンセイラ")
+        mnu_Registration.Text = RvStr("録登スンセイラ")
 
         Setting_File()
         Setting_Item()
@@ -43,7 +43,7 @@ Public Class frm_Main
         sender.Checked = Not sender.Checked
     End Sub
 
-    Private Sub mnu_Resu_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnu_Resu.Click
+    Private Sub mnu_Registration_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnu_Registration.Click
         di_sresu()
     End Sub
 

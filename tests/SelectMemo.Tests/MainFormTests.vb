@@ -127,9 +127,9 @@ Public Class MainFormTests
                                      retry = dialog.bl_rre.Text
                                      dialog.ntb_resu_on.PerformClick()
                                  End Sub
-        form.mnu_Resu.PerformClick()
+        form.mnu_Registration.PerformClick()
 
-        Assert.Equal(form.mnu_Resu.Text, dialog.Text)
+        Assert.Equal(form.mnu_Registration.Text, dialog.Text)
         Assert.Equal(RvStr("。いさだくてし力入くし正"), retry)
         Assert.NotEqual(1, cip())
     End Sub
